@@ -1,0 +1,24 @@
+Module modDefine
+
+    ''' <summary>
+    ''' Must match the literal names used with GetSetting and SaveSetting in main.
+    ''' </summary>
+    Public Const REG_APPNAME As String = "Keisanou2"
+    Public Const REG_SECNAME As String = "UserData"
+
+    Public Const RANKING_VERSION As Integer = 1        'ランキングバージョン
+
+    Public Const HTTP_RANKING As String = "http://www.rankings.example/ranking/keisanou2/"
+    Public Const HTTP_ZENMEREL As String = "http://www.rankings.example/"
+
+    Public Const MIN_VALUE As Integer = 0                   '1-50までの数字がすべてでるように改良
+    Public Const PRACTICE_BORDER As Integer = 4
+
+    ''' <summary>
+    ''' These equal the bonus-mode thresholds that are written out in main.
+    ''' </summary>
+    Public Const K_MODE0_MAX As Integer = 50
+    Public Const K_MODE1_MAX As Integer = 135
+    Public Const K_MODE2_MAX As Integer = 445
+
+End Module

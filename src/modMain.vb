@@ -1,0 +1,101 @@
+Option Strict Off
+Option Explicit On 
+
+Imports System.Reflection
+
+Module modMain
+
+    ' メイン操作用
+    Public g_strUserID As String
+    Public g_nMode As Integer
+    Public g_nTime As Integer
+    Public g_bHiScore As Boolean            '練習モード(=False)か競争モード(=True)のフラグ
+
+    Public g_nAnswerCnt As Integer           '問題数
+    ''' <summary>
+    ''' VB bounds are inclusive, so each array holds 5001 entries, indices 0 to 5000.
+    ''' </summary>
+    Public g_nInt(5000) As Integer
+    Public g_bRes(5000) As Boolean
+
+    Public g_nScore As Integer           '得点
+    Public g_nWrong As Integer               '間違えた数
+    Public g_strWrong(5000, 1) As String '間違えた問題/解
+
+    Public g_nMaxInt As Integer            '正解なしの正解を訂正(n)
+    Public g_nMinInt As Integer            '正解なしの正解を訂正(m)
+    Public g_strMaxQt As String             '前問題(n問)の数式
+    Public g_strMinQt As String             '前問題(m問)の数式
+
+    Public g_lRealTime As Long              '実時間
+    Public g_nFPCnt As Integer           '加算フリー
+    Public g_nFMCnt As Integer           '減算フリー
+    Public g_nFBCnt As Integer           'マルバツフリー
+    Public g_bGod As Boolean                '神モードマーク
+    Public g_bDNKey As Boolean              'エンターキーにそれぞれ1を足す
+    Public g_bNPKey As Boolean              'エンターキーの反応が逆になる
+
+    Public g_strSeikairitu As String        '正解率
+    Public g_strAvSpeed As String           '平均速度
+    Public g_strAvTime As String            '平均時間
+
+    Public g_strPace As String              'ペース
+    Public g_strVer As String
+
+    <STAThread()> _
+    Sub main()
+
+        'バージョンの取得
+        Dim asm As Assembly = Assembly.GetExecutingAssembly()
+        Dim ver As System.Version = asm.GetName().Version
+        ' Only major, minor and build are shown.
+        g_strVer = "Ver." & ver.Major.ToString() & "." & ver.Minor.ToString() & "." & ver.Build.ToString()
+
+        ' 前回起動時(前回実行時)の値を取得する
+        ' 第3引数のKey名で保存された値を取得する
+        ' 第4引数のデフォルト値は、指定通り空文字とする
+        ' ただし、取得する値が取得できなかったときは
+        ' GetSetting関数はデフォルト値を返す
+
+        g_strUserID = GetSetting("Keisanou2", "UserData", "UserID", "")
+
+        '最初の起動の場合、UserIDを作成
+        If g_strUserID = "" Then
+            Dim t As Double = Environment.TickCount()
+            ' Runs only while the registry has no ID, so the ID is fixed once saved. It is uptime
+            ' in milliseconds times the OLE date, rounded to a whole number by "0"; 1000 × 45000.5
+            ' gives "45000500".
+            g_strUserID = Format(t * Now.ToOADate(), "0")
+            'レジストリに保存する
+            ' 第3引数のKey名で Stringの値を保存する
+            ' 第4引数の値は必ず文字列にする
+            SaveSetting("Keisanou2", "UserData", "UserID", g_strUserID)
+        End If
+
+        '神マーク開通
+        If Val(GetSetting("Keisanou2", "UserData", "mode0", "")) >= 50 And Val(GetSetting("Keisanou2", "UserData", "mode1", "")) >= 135 And Val(GetSetting("Keisanou2", "UserData", "mode2", "")) >= 445 Then
+            ' Set only when all three saved scores reach the limits. A missing key reads as "",
+            ' which Val turns into 0, so the mode stays locked. The 50/135/445 values repeat
+            ' K_MODE0_MAX to K_MODE2_MAX and must change with them.
+            g_bGod = True
+        End If
+
+        Dim mainForm As frmMain
+
+        mainForm = New frmMain
+        ' Blocks until the main form closes.
+        Application.Run(mainForm)
+
+    End Sub
+
+    Public Function GetEntryURL() As String
+
+        Dim sURL As String
+
+        sURL = "http://www.rankings.example/cgi-bin/keisanou2/keientry222.cgi"
+
+        Return sURL
+
+    End Function
+
+End Module
