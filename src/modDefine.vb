@@ -11,6 +11,8 @@ Module modDefine
     Public Const HTTP_RANKING As String = "http://www.rankings.example/ranking/keisanou2/"
     Public Const HTTP_ZENMEREL As String = "http://www.rankings.example/"
 
+    Public Const gcBAS_MODE As Integer = 0                 'スタンダードモード(30秒間激走モード)
+
     Public Const MIN_VALUE As Integer = 0                   '1-50までの数字がすべてでるように改良
     Public Const PRACTICE_BORDER As Integer = 4
 
