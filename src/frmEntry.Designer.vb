@@ -61,7 +61,7 @@ Partial Class frmEntry
         Me.MinimizeBox = False
         Me.Name = "frmEntry"
         Me.ShowInTaskbar = False
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "お名前を入れてエントリー"
         Me.ResumeLayout(False)
         Me.PerformLayout()
