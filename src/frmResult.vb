@@ -174,10 +174,12 @@ Public Class frmResult
             Next i
         End If
 
-        ' At 2 pixels per bar the 368-pixel box holds about 184 bars. For example, 200 answers
-        ' gives Maximum 30.
-        If g_nAnswerCnt > 181 Then
-            HSBar.Maximum = g_nAnswerCnt - 170
+        ' At 2 pixels per bar the 368-pixel box holds about 182 bars, and at 4 pixels in the
+        ' standard mode about 91. The scroll bar stops at Maximum - 9, so 179 (or 89) bars show at
+        ' its end. For example, 200 answers at 2 pixels gives Maximum 30.
+        Dim intCASpan As Integer = IIf(g_nMode = gcBAS_MODE, 4, 2)       '棒の間隔(Pic_Paint と同じ)
+        If g_nAnswerCnt > 362 \ intCASpan Then
+            HSBar.Maximum = g_nAnswerCnt + 9 - 358 \ intCASpan
         Else
             HSBar.Enabled = False
         End If

@@ -16,14 +16,15 @@ Public Class ResultTests
                          scrollMax = r.HSBar.Maximum
                          r.btnClose.PerformClick()
                      End Sub)
-        GameTests.Play(f, 200)
+        GameTests.Play(f, 100)
         f.Close()
 
-        Assert.StartsWith("97.09％ (200/206)|200|", labels)
+        Assert.StartsWith("94.34％ (100/106)|100|", labels)
         Assert.Matches("\|[\d.]+問／秒\|[\d.]+ミリ秒\|（\d+問ペース）\|(< .+ > \d+ミリ秒|無効)\|< .+ > \d+ミリ秒\|(＋|－|×|なし)$", labels)
         Assert.Equal(6, mistakes)
+        ' 106 bars 4 pixels apart overflow the box; at the scroll bar's end the last 89 show.
         Assert.True(scroll)
-        Assert.Equal(206 - 170, scrollMax)
+        Assert.Equal(106 - 80, scrollMax)
         Assert.True(r.IsDisposed)
     End Sub
 
