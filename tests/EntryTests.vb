@@ -55,21 +55,17 @@ Public Class EntryTests
         g_bHiScore = True
         Dim texts As New Collections.Generic.List(Of String), open As Boolean
         Dim e As New frmEntry
+        Dim readMessage As Action(Of Form) = Sub(m)
+                                                 texts.Add(UI.MessageText(m))
+                                                 UI.Click(m, "OK")
+                                             End Sub
         UI.WhenShown(Sub(w)
                          e.btnEntry.PerformClick()
                          e.txtName.Text = "花子"
                          e.btnEntry.PerformClick()
                          open = e.Visible
                          e.btnCancel.PerformClick()
-                     End Sub,
-                     Sub(m)
-                         texts.Add(UI.MessageText(m))
-                         UI.Click(m, "OK")
-                     End Sub,
-                     Sub(m)
-                         texts.Add(UI.MessageText(m))
-                         UI.Click(m, "OK")
-                     End Sub)
+                     End Sub, readMessage, readMessage)
         e.ShowDialog()
         e.Dispose()
         Assert.True(open)

@@ -124,12 +124,11 @@ Public Class GameTests
         UI.Reset("", "1")
         Dim f As frmMain = UI.NewMain(1)
         Dim entry As Boolean
-        UI.WhenShown(Sub(m) UI.Click(m, "OK"),
-                     Sub(r)
-                         entry = CType(r, frmResult).btnEntry.Enabled
-                         CType(r, frmResult).btnClose.PerformClick()
-                     End Sub,
-                     Sub(m) UI.Click(m, "Yes"))
+        Dim readResult As Action(Of Form) = Sub(r)
+                                                entry = CType(r, frmResult).btnEntry.Enabled
+                                                CType(r, frmResult).btnClose.PerformClick()
+                                            End Sub
+        UI.WhenShown(Sub(m) UI.Click(m, "OK"), readResult, Sub(m) UI.Click(m, "Yes"))
         Play(f, 2)
         Assert.Equal(New String() {"MessageBoxForm 最高得点！", "frmResult ", "MessageBoxForm ご注意！"}, UI.Shown)
         Assert.True(entry)
@@ -137,10 +136,7 @@ Public Class GameTests
         Assert.Equal("2", f.lblHiScore.Text)
 
         UI.Shown.Clear()
-        UI.WhenShown(Sub(r)
-                         entry = CType(r, frmResult).btnEntry.Enabled
-                         CType(r, frmResult).btnClose.PerformClick()
-                     End Sub)
+        UI.WhenShown(readResult)
         Play(f, 2)
         Assert.Equal(New String() {"frmResult "}, UI.Shown)
         Assert.False(entry)
