@@ -403,13 +403,13 @@ Public Class frmMain
 
         Select Case g_nMode
             Case 0
-                lblHiScore.Text = GetSetting("Keisanou2", "UserData", "mode0", "")
+                lblHiScore.Text = GetSetting(REG_APPNAME, REG_SECNAME, "mode0", "")
             Case 1
-                lblHiScore.Text = GetSetting("Keisanou2", "UserData", "mode1", "")
+                lblHiScore.Text = GetSetting(REG_APPNAME, REG_SECNAME, "mode1", "")
             Case 2
-                lblHiScore.Text = GetSetting("Keisanou2", "UserData", "mode2", "")
+                lblHiScore.Text = GetSetting(REG_APPNAME, REG_SECNAME, "mode2", "")
             Case 3
-                lblHiScore.Text = GetSetting("Keisanou2", "UserData", "mode3", "")
+                lblHiScore.Text = GetSetting(REG_APPNAME, REG_SECNAME, "mode3", "")
             Case Else
                 lblHiScore.Text = "---"
         End Select
@@ -423,13 +423,13 @@ Public Class frmMain
         ' Only timed modes keep a high score, and other modes save nothing.
         Select Case g_nMode
             Case 0
-                SaveSetting("Keisanou2", "UserData", "mode0", lblHiScore.Text)
+                SaveSetting(REG_APPNAME, REG_SECNAME, "mode0", lblHiScore.Text)
             Case 1
-                SaveSetting("Keisanou2", "UserData", "mode1", lblHiScore.Text)
+                SaveSetting(REG_APPNAME, REG_SECNAME, "mode1", lblHiScore.Text)
             Case 2
-                SaveSetting("Keisanou2", "UserData", "mode2", lblHiScore.Text)
+                SaveSetting(REG_APPNAME, REG_SECNAME, "mode2", lblHiScore.Text)
             Case 3
-                SaveSetting("Keisanou2", "UserData", "mode3", lblHiScore.Text)
+                SaveSetting(REG_APPNAME, REG_SECNAME, "mode3", lblHiScore.Text)
         End Select
     End Sub
 

@@ -1,7 +1,7 @@
 Module modDefine
 
     ''' <summary>
-    ''' Must match the literal names used with GetSetting and SaveSetting in main.
+    ''' The application and section names under which GetSetting and SaveSetting keep the data.
     ''' </summary>
     Public Const REG_APPNAME As String = "Keisanou2"
     Public Const REG_SECNAME As String = "UserData"
@@ -17,7 +17,7 @@ Module modDefine
     Public Const PRACTICE_BORDER As Integer = 4
 
     ''' <summary>
-    ''' These equal the bonus-mode thresholds that are written out in main.
+    ''' The high scores that the three timed modes must reach to open the hidden mode.
     ''' </summary>
     Public Const K_MODE0_MAX As Integer = 50
     Public Const K_MODE1_MAX As Integer = 135

@@ -57,7 +57,7 @@ Module modMain
         ' ただし、取得する値が取得できなかったときは
         ' GetSetting関数はデフォルト値を返す
 
-        g_strUserID = GetSetting("Keisanou2", "UserData", "UserID", "")
+        g_strUserID = GetSetting(REG_APPNAME, REG_SECNAME, "UserID", "")
 
         '最初の起動の場合、UserIDを作成
         If g_strUserID = "" Then
@@ -69,14 +69,13 @@ Module modMain
             'レジストリに保存する
             ' 第3引数のKey名で Stringの値を保存する
             ' 第4引数の値は必ず文字列にする
-            SaveSetting("Keisanou2", "UserData", "UserID", g_strUserID)
+            SaveSetting(REG_APPNAME, REG_SECNAME, "UserID", g_strUserID)
         End If
 
         '神マーク開通
-        If Val(GetSetting("Keisanou2", "UserData", "mode0", "")) >= 50 And Val(GetSetting("Keisanou2", "UserData", "mode1", "")) >= 135 And Val(GetSetting("Keisanou2", "UserData", "mode2", "")) >= 445 Then
+        If Val(GetSetting(REG_APPNAME, REG_SECNAME, "mode0", "")) >= K_MODE0_MAX And Val(GetSetting(REG_APPNAME, REG_SECNAME, "mode1", "")) >= K_MODE1_MAX And Val(GetSetting(REG_APPNAME, REG_SECNAME, "mode2", "")) >= K_MODE2_MAX Then
             ' Set only when all three saved scores reach the limits. A missing key reads as "",
-            ' which Val turns into 0, so the mode stays locked. The 50/135/445 values repeat
-            ' K_MODE0_MAX to K_MODE2_MAX and must change with them.
+            ' which Val turns into 0, so the mode stays locked.
             g_bGod = True
         End If
 
