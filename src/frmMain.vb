@@ -39,8 +39,6 @@ Public Class frmMain
         items.Add("引き算マシン")
         items.Add("掛け算マシン")
 
-        items = Nothing
-
         cmbMode.SelectedIndex = 0
         FinishGame()
 
@@ -350,8 +348,8 @@ Public Class frmMain
     Private Sub Pic1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Pic1.Paint
 
         Dim nValue As Integer
-        Dim pnMain As Object
-        Dim pnSub As Object
+        Dim pnMain As Pen
+        Dim pnSub As Pen
 
         If g_bGod = True Then
             pnMain = New System.Drawing.Pen(Color.Yellow, 22)
@@ -360,7 +358,6 @@ Public Class frmMain
             pnMain = New System.Drawing.Pen(Color.DarkBlue, 22)
             pnSub = New System.Drawing.Pen(Color.Red, 22)
         End If
-        Dim g As System.Drawing.Graphics
 
         ' A zero value draws the whole bar in the main colour, as after FinishGame.
         If m_nValue = 0 Then
@@ -369,10 +366,8 @@ Public Class frmMain
             ' Scales the remaining tenths onto the 320-pixel bar. 170 of 300 gives 181, and the
             ' part right of that is drawn in the second colour.
             nValue = CType(320 / (g_nTime * 10) * m_nValue, Integer)
-            g = e.Graphics
-            g.DrawLine(pnMain, 0, 0, 320, 0)
-            g.DrawLine(pnSub, 320, 0, nValue, 0)
-            g = Nothing
+            e.Graphics.DrawLine(pnMain, 0, 0, 320, 0)
+            e.Graphics.DrawLine(pnSub, 320, 0, nValue, 0)
         End If
 
         pnSub.Dispose()

@@ -52,7 +52,7 @@ Public Class frmResult
         j = 0 '棒の位置を原点に
 
         ' Drawing starts at the scrolled index, and j puts that bar at the left edge.
-        For i = HSBar.Value To g_nAnswerCnt - 1 Step 1
+        For i = HSBar.Value To g_nAnswerCnt - 1
             ' One pixel is about 10 ms, so the 200-pixel box tops out at 2 s. For example, 1500 ms
             ' gives h = 150, and the bar starts at y = 50, on the 1.5 s guide line.
             h = g_nInt(i) / 10                                          '大描画領域に対する表示比率(1画素≒10ms)
@@ -62,8 +62,6 @@ Public Class frmResult
                         j * intCASpan + 1, cCHIGH)
             j += 1
         Next i
-
-        g = Nothing
 
         penL.Dispose()
         penX.Dispose()

@@ -46,8 +46,7 @@ Module modMain
     Sub main()
 
         'バージョンの取得
-        Dim asm As Assembly = Assembly.GetExecutingAssembly()
-        Dim ver As System.Version = asm.GetName().Version
+        Dim ver As System.Version = Assembly.GetExecutingAssembly().GetName().Version
         ' Only major, minor and build are shown.
         g_strVer = "Ver." & ver.Major.ToString() & "." & ver.Minor.ToString() & "." & ver.Build.ToString()
 
@@ -61,11 +60,10 @@ Module modMain
 
         '最初の起動の場合、UserIDを作成
         If g_strUserID = "" Then
-            Dim t As Double = Environment.TickCount()
             ' Runs only while the registry has no ID, so the ID is fixed once saved. It is uptime
             ' in milliseconds times the OLE date, rounded to a whole number by "0"; 1000 × 45000.5
             ' gives "45000500".
-            g_strUserID = Format(t * Now.ToOADate(), "0")
+            g_strUserID = Format(Environment.TickCount * Now.ToOADate(), "0")
             'レジストリに保存する
             ' 第3引数のKey名で Stringの値を保存する
             ' 第4引数の値は必ず文字列にする
@@ -79,21 +77,14 @@ Module modMain
             g_bGod = True
         End If
 
-        Dim mainForm As frmMain
-
-        mainForm = New frmMain
         ' Blocks until the main form closes.
-        Application.Run(mainForm)
+        Application.Run(New frmMain)
 
     End Sub
 
     Public Function GetEntryURL() As String
 
-        Dim sURL As String
-
-        sURL = "http://www.rankings.example/cgi-bin/keisanou2/keientry222.cgi"
-
-        Return sURL
+        Return "http://www.rankings.example/cgi-bin/keisanou2/keientry222.cgi"
 
     End Function
 
