@@ -431,11 +431,11 @@ Public Class frmMain
     Private Sub frmMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Top-row digit keys and numeric keypad keys are flagged apart. StartGame clears both
         ' flags.
-        If 48 <= e.KeyCode And e.KeyCode <= 57 Then
+        If Keys.D0 <= e.KeyCode And e.KeyCode <= Keys.D9 Then
             g_bDNKey = True
         End If
 
-        If 96 <= e.KeyCode And e.KeyCode <= 105 Then
+        If Keys.NumPad0 <= e.KeyCode And e.KeyCode <= Keys.NumPad9 Then
             g_bNPKey = True
         End If
     End Sub
