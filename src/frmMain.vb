@@ -337,9 +337,9 @@ Public Class frmMain
             Else
                 g_bHiScore = False
             End If
-            Dim frmResult As New frmResult
-            frmResult.ShowDialog(Me)
-            frmResult.Dispose()
+            Dim ResultWindow As New frmResult
+            ResultWindow.ShowDialog(Me)
+            ResultWindow.Dispose()
 
             FinishGame()
         End If

@@ -81,10 +81,10 @@ Public Class frmResult
         ' lengthens the mistake list.
         intFW = g_nFPCnt + g_nFMCnt + g_nFBCnt
 
-        Dim lngRT As Double             '１時間問題開始→最後尾が解かれる瞬間
-        Dim strTime As String, strCorrect As String         '時間　/　正解数のテキストを入れる
+        Dim dblRT As Double             '１時間問題開始→最後尾が解かれる瞬間
+        Dim strCount As String, strCorrect As String        '正解数　/　正解率のテキストを入れる
 
-        lngRT = g_lRealTime / 1000
+        dblRT = g_lRealTime / 1000
         ' These are cleared first so a failed guard leaves no previous round's values.
         g_strSeikairitu = ""            '有効な正解率のストリング
         g_strAvSpeed = ""               '平均回答速度
@@ -92,23 +92,23 @@ Public Class frmResult
         g_strPace = ""                  '解答ペース
 
         ' This guard prevents division by zero, and the labels keep "無効".
-        If g_nAnswerCnt > 0 And lngRT > 0 Then
+        If g_nAnswerCnt > 0 And dblRT > 0 Then
 
             strCorrect = Format(g_nScore * 100 / g_nAnswerCnt, "0.0#")          '正解率
-            strTime = g_nScore & "/" & g_nAnswerCnt                             '正解/全問
+            strCount = g_nScore & "/" & g_nAnswerCnt                            '正解/全問
 
-            g_strSeikairitu = strCorrect & "," & strTime                        '履歴書込み用
-            lblSeikai.Text = strCorrect & "％ (" & strTime & ")"                'ラベルに代入
+            g_strSeikairitu = strCorrect & "," & strCount                       '履歴書込み用
+            lblSeikai.Text = strCorrect & "％ (" & strCount & ")"               'ラベルに代入
 
             lblScore.Text = g_nScore                                            'スコア
 
-            g_strAvSpeed = Format(g_nAnswerCnt / lngRT, "0.0#")                 '問/秒
+            g_strAvSpeed = Format(g_nAnswerCnt / dblRT, "0.0#")                 '問/秒
             lblAvSpeed.Text = g_strAvSpeed & "問／秒"
-            g_strAvTime = Format((lngRT * 1000) / g_nAnswerCnt, "0.0#")         'ms/問
+            g_strAvTime = Format((dblRT * 1000) / g_nAnswerCnt, "0.0#")         'ms/問
             lblAvTime.Text = g_strAvTime & "ミリ秒"
             ' The answer rate is projected over g_nTime. For example, 60 answers in 30 s with
             ' g_nTime 60 gives 120.
-            g_strPace = CStr(CInt(g_nAnswerCnt * g_nTime / lngRT))              '○問ぺース
+            g_strPace = CStr(CInt(g_nAnswerCnt * g_nTime / dblRT))              '○問ぺース
             lblPace.Text = "（" & g_strPace & "問ペース）"
 
             If g_nMinInt <> 0 Then lblMinInt.Text = "< " & g_strMinQt & " > " & CStr(g_nMinInt) & "ミリ秒"  '最も短い回答時間
