@@ -9,7 +9,7 @@ Module modMain
     Public g_strUserID As String
     Public g_nMode As Integer
     Public g_nTime As Integer
-    Public g_bHiScore As Boolean            '練習モード(=False)か競争モード(=True)のフラグ
+    Public g_bHiScore As Boolean            'ハイスコアを更新した(=True)かのフラグ(エントリー可)
 
     Public g_nAnswerCnt As Integer           '問題数
     ''' <summary>
@@ -22,18 +22,18 @@ Module modMain
     Public g_nWrong As Integer               '間違えた数
     Public g_strWrong(5000, 1) As String '間違えた問題/解
 
-    Public g_nMaxInt As Integer            '正解なしの正解を訂正(n)
-    Public g_nMinInt As Integer            '正解なしの正解を訂正(m)
-    Public g_strMaxQt As String             '前問題(n問)の数式
-    Public g_strMinQt As String             '前問題(m問)の数式
+    Public g_nMaxInt As Integer            '最も長い回答時間(ミリ秒)
+    Public g_nMinInt As Integer            '最も短い回答時間(ミリ秒)
+    Public g_strMaxQt As String             '最も長い回答時間の問題
+    Public g_strMinQt As String             '最も短い回答時間の問題
 
     Public g_lRealTime As Long              '実時間
-    Public g_nFPCnt As Integer           '加算フリー
-    Public g_nFMCnt As Integer           '減算フリー
-    Public g_nFBCnt As Integer           'マルバツフリー
+    Public g_nFPCnt As Integer           'たし算のミス数
+    Public g_nFMCnt As Integer           'ひき算のミス数
+    Public g_nFBCnt As Integer           'かけ算のミス数
     Public g_bGod As Boolean                '神モードマーク
-    Public g_bDNKey As Boolean              'エンターキーにそれぞれ1を足す
-    Public g_bNPKey As Boolean              'エンターキーの反応が逆になる
+    Public g_bDNKey As Boolean              '数字キー(上段)で答えたフラグ
+    Public g_bNPKey As Boolean              'テンキーで答えたフラグ
 
     Public g_strSeikairitu As String        '正解率
     Public g_strAvSpeed As String           '平均速度
