@@ -385,7 +385,7 @@ Public Class frmMain
         End If
         LoadScore()
 
-        If g_nMode < 4 Then
+        If g_nMode < PRACTICE_BORDER Then
             btnClear.Enabled = True
             m_bPractice = False
         Else
